@@ -1,7 +1,7 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' Drives a real Form1, shown on a window thread of its own, as a user would: controls by name,
+''' Drives a real Form1, shown on the one window thread below, as a user would: controls by name,
 ''' clicks and selections, and the texts the window shows.
 ''' </summary>
 Module Window
