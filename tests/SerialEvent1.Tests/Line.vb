@@ -13,7 +13,12 @@ Class Line
     Sub New(ByVal port As String)
         Me.Port = port
         Dim other = IO.Path.Combine(IO.Path.GetTempPath(), "peer-" & IO.Path.GetFileName(port))
-        socat = Process.Start("socat", $"pty,raw,echo=0,link={port} pty,raw,echo=0,link={other}")
+        ' Links left by an earlier run would be taken for this one's. With wait-slave socat ends once
+        ' the test's end is closed, also when the test process dies.
+        IO.File.Delete(port)
+        IO.File.Delete(other)
+        socat = Process.Start(New ProcessStartInfo("socat", $"pty,raw,echo=0,link={port} pty,raw,echo=0,link={other},wait-slave") With {
+            .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
         Do Until IO.File.Exists(port) AndAlso IO.File.Exists(other)
             Threading.Thread.Sleep(20)
         Loop
