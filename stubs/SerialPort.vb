@@ -115,7 +115,7 @@ Namespace Global.System.IO.Ports
             If port Is Nothing Then Throw New InvalidOperationException("The port is closed.")
         End Sub
 
-        ''' <summary>Moves what arrives into the buffer until this opening is closed.</summary>
+        ''' <summary>Moves what arrives into the buffer until this opening is closed or the other end goes.</summary>
         Private Sub Receive(ByVal input As Global.System.IO.FileStream, ByVal output As Global.System.IO.FileStream)
             Dim chunk(4095) As Byte
             Dim watch As New PollFd With {.fd = input.SafeFileHandle.DangerousGetHandle().ToInt32(), .events = 1}
@@ -123,6 +123,7 @@ Namespace Global.System.IO.Ports
                 Do While port Is output
                     If poll(watch, 1, 100) > 0 Then
                         Dim n = input.Read(chunk, 0, chunk.Length)
+                        If n = 0 Then Exit Do
                         SyncLock received
                             If port IsNot output Then Exit Do
                             For i = 0 To n - 1
