@@ -126,23 +126,29 @@ Public Class Form1
 
         If Me.btnConnect.Text = "Connect" Then
             'Port öffnen
-            Me.SerialPort1.PortName = Me.cmbPort.Text
-            ' 8 data bits, one stop bit, no parity and no handshake.
-            Me.SerialPort1.BaudRate = CInt(cmbBaud.Text)
-            Me.SerialPort1.DataBits = 8
-            Me.SerialPort1.StopBits = 1
-            Me.SerialPort1.Parity = 0
-            Me.SerialPort1.Handshake = 0
-            Me.SerialPort1.RtsEnable = True
-            Me.SerialPort1.DtrEnable = False
-            Me.SerialPort1.WriteBufferSize = 32000
-            Me.SerialPort1.ReadBufferSize = 32000
-            Me.SerialPort1.ReadTimeout = 1000000
-            Me.SerialPort1.WriteTimeout = 1000000
+            Try
+                Me.SerialPort1.PortName = Me.cmbPort.Text
+                ' 8 data bits, one stop bit, no parity and no handshake.
+                Me.SerialPort1.BaudRate = CInt(cmbBaud.Text)
+                Me.SerialPort1.DataBits = 8
+                Me.SerialPort1.StopBits = 1
+                Me.SerialPort1.Parity = 0
+                Me.SerialPort1.Handshake = 0
+                Me.SerialPort1.RtsEnable = True
+                Me.SerialPort1.DtrEnable = False
+                Me.SerialPort1.WriteBufferSize = 32000
+                Me.SerialPort1.ReadBufferSize = 32000
+                Me.SerialPort1.ReadTimeout = 1000000
+                Me.SerialPort1.WriteTimeout = 1000000
 
-            ' After opening, both buffers are discarded. The line is then held in break for 100 ms
-            ' before PPSinit sends the first frame.
-            Me.SerialPort1.Open()
+                ' After opening, both buffers are discarded. The line is then held in break for 100 ms
+                ' before PPSinit sends the first frame.
+                Me.SerialPort1.Open()
+            Catch eErr As Exception
+                ' A port that is gone or busy, or a baud rate that is not a number, leaves the port closed.
+                MsgBox(eErr.Message)
+                Exit Sub
+            End Try
 
             '------- neu
             Me.SerialPort1.DiscardInBuffer()

@@ -73,6 +73,22 @@ Module Window
         Return done()
     End Function
 
+    ''' <summary>Does what, closing each message box it brings up, and returns the texts of those boxes.</summary>
+    Function Said(ByVal form As Form, ByVal what As Action) As List(Of String)
+        Dim texts As New List(Of String)
+        Using closer As New Timer With {.Interval = 100, .Enabled = True}
+            AddHandler closer.Tick,
+                Sub()
+                    For Each box In Application.OpenForms.Cast(Of Form).Where(Function(f) f IsNot form).ToList()
+                        texts.AddRange(box.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Select(Function(f) f.GetValue(box)).OfType(Of String))
+                        box.Close()
+                    Next
+                End Sub
+            what()
+        End Using
+        Return texts
+    End Function
+
     Sub Pump(ByVal ms As Integer)
         PumpUntil(Function() False, ms)
     End Sub
