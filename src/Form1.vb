@@ -225,7 +225,6 @@ Public Class Form1
         Else
             Dim ptr As Integer
             Dim ptr1 As Integer
-            Dim myString = text
             Dim i As Integer
 
             ' Bytes 2 and 3 are a big-endian count of hundredths of a volt, for example 4 and 176
@@ -357,9 +356,7 @@ Public Class Form1
     Private Sub PPScmd()
         Dim buffer(24) As Byte
         Dim c As Integer
-        Dim um As Integer
         Dim ptr As Integer
-        Dim m As Integer
         Dim a As Integer
         Dim v As Integer
 
@@ -876,7 +873,7 @@ Public Class Form1
         Label6.Text = TimeOfDay
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoUpdateCheckBox.CheckedChanged
+    Private Sub AutoUpdateCheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoUpdateCheckBox.CheckedChanged
         AutoUpdate = AutoUpdateCheckBox.Checked
     End Sub
 
